@@ -90,7 +90,7 @@ Public Class Debug
 			End If
 
 			' Only the length is tested, so "7" and "123" are reported.
-			If Form1.Routes(i).Route.Length <> 2 Then
+			If Form1.Routes(i).RouteNumber.Length <> 2 Then
 				terr = terr + 1
 				report = report & terr & ") Route no. " & (i + 1) & ": Invalid route. The route code must have 2 digits." & vbCrLf & line & vbCrLf
 			End If
@@ -107,7 +107,7 @@ Public Class Debug
 					' Every unordered pair is met twice, as (i, j) and (j, i). Only the first,
 					' with i below j, is reported, so three routes sharing one code give three
 					' reports.
-					If Form1.Routes(i).Line & Form1.Routes(i).Route = Form1.Routes(j).Line & Form1.Routes(j).Route Then ' We found 2 routes on the same route, and we need to validate all kinds of direction.
+					If Form1.Routes(i).Line & Form1.Routes(i).RouteNumber = Form1.Routes(j).Line & Form1.Routes(j).RouteNumber Then ' We found 2 routes on the same route, and we need to validate all kinds of direction.
 						Dim dTemp As Boolean = False
 						For Each item As RouteDublettes In RouteDubl
 							If (item.First = i And item.Second = j) Or (item.First = j And item.Second = i) Then ' We already found that this dublette was found.

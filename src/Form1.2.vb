@@ -44,7 +44,7 @@ Partial Public Class Form1
         Process.Start("http://www.busdisplay.example")
     End Sub
 
-    Private Sub CreateHofFile()
+    Private Sub ClearFileData()
         'Reset all listViews
         listBusstops.Items.Clear()
         listTermini.Items.Clear()
@@ -59,6 +59,10 @@ Partial Public Class Form1
         LastRouteIndex = -1
         LastStopIndex = -1
         LastTerminiIndex = -1
+    End Sub
+
+    Private Sub CreateHofFile()
+        ClearFileData()
 
         Try 'Open new HOF File
 
@@ -127,10 +131,10 @@ Partial Public Class Form1
                 Dim tmp_char As Integer = -1
                 ' An empty MaxLength attribute leaves tmp_char at -1. A non-numeric value makes
                 ' Convert.ToInt32 throw, which lands in the outer Catch.
-                If node.Attributes.Item("MaxLength").Value <> "" Then
-                    tmp_char = Convert.ToInt32(node.Attributes.Item("MaxLength").Value)
+                If node.Attributes.ItemOf("MaxLength").Value <> "" Then
+                    tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
-                Dim tmp_charstring As String = node.Attributes.Item("Characters").Value
+                Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
                 Dim tmp_stringValue As New stringValue(tmp_string, ReadChars, tmp_char, tmp_charstring)
                 ReferenceTerminusList.Add(tmp_stringValue)
             Next
@@ -143,10 +147,10 @@ Partial Public Class Form1
                 node = doc.DocumentElement.Item("BusstopStrings").ChildNodes.Item(x - 1)
                 Dim tmp_string As String = node.InnerText
                 Dim tmp_char As Integer = -1
-                If node.Attributes.Item("MaxLength").Value <> "" Then
-                    tmp_char = Convert.ToInt32(node.Attributes.Item("MaxLength").Value)
+                If node.Attributes.ItemOf("MaxLength").Value <> "" Then
+                    tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
-                Dim tmp_charstring As String = node.Attributes.Item("Characters").Value
+                Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
                 Dim tmp_stringValue As New stringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
                 ReferenceBusstopList.Add(tmp_stringValue)
             Next
@@ -180,22 +184,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub LoadHofFile(ByVal HofFile As String)
-        'Reset all listViews
-        listBusstops.Items.Clear()
-        listTermini.Items.Clear()
-        CleanBusstopFields()
-        CleanTerminusFields()
         ' All data is cleared before the file is read. A load that fails or is cancelled therefore
         ' leaves the lists empty and the tabs hidden, not the previous file.
-        TabControl1.Visible = False
-
-        Termini.Clear()
-        BusStops.Clear()
-        Routes.Clear()
-        'Reset all Index-trackers
-        LastRouteIndex = -1
-        LastStopIndex = -1
-        LastTerminiIndex = -1
+        ClearFileData()
 
         Try
             Dim templatePath, tmpString, tmpAuthorText As String
@@ -311,10 +302,10 @@ Partial Public Class Form1
                         node = doc.DocumentElement.Item("TerminusStrings").ChildNodes.Item(x - 1)
                         Dim tmp_string As String = node.InnerText
                         Dim tmp_char As Integer = -1
-                        If node.Attributes.Item("MaxLength").Value <> "" Then
-                            tmp_char = Convert.ToInt32(node.Attributes.Item("MaxLength").Value)
+                        If node.Attributes.ItemOf("MaxLength").Value <> "" Then
+                            tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                         End If
-                        Dim tmp_charstring As String = node.Attributes.Item("Characters").Value
+                        Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
                         Dim tmp_stringValue As New stringValue(tmp_string, readChars, tmp_char, tmp_charstring)
                         tmp_stringList.Add(tmp_stringValue)
                     Next
@@ -341,10 +332,10 @@ Partial Public Class Form1
                         node = doc.DocumentElement.Item("BusstopStrings").ChildNodes.Item(x - 1)
                         Dim tmp_string As String = node.InnerText
                         Dim tmp_char As Integer = -1
-                        If node.Attributes.Item("MaxLength").Value <> "" Then
-                            tmp_char = Convert.ToInt32(node.Attributes.Item("MaxLength").Value)
+                        If node.Attributes.ItemOf("MaxLength").Value <> "" Then
+                            tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                         End If
-                        Dim tmp_charstring As String = node.Attributes.Item("Characters").Value
+                        Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
                         Dim tmp_stringValue As New stringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
                         tmp_busstopStrings.Add(tmp_stringValue)
                     Next
@@ -399,10 +390,10 @@ Partial Public Class Form1
                 node = doc.DocumentElement.Item("TerminusStrings").ChildNodes.Item(x - 1)
                 Dim tmp_string As String = node.InnerText
                 Dim tmp_char As Integer = -1
-                If node.Attributes.Item("MaxLength").Value <> "" Then
-                    tmp_char = Convert.ToInt32(node.Attributes.Item("MaxLength").Value)
+                If node.Attributes.ItemOf("MaxLength").Value <> "" Then
+                    tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
-                Dim tmp_charstring As String = node.Attributes.Item("Characters").Value
+                Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
                 Dim tmp_stringValue As New stringValue(tmp_string, tmp_readChars, tmp_char, tmp_charstring)
                 ReferenceTerminusList.Add(tmp_stringValue)
             Next
@@ -415,10 +406,10 @@ Partial Public Class Form1
                 node = doc.DocumentElement.Item("BusstopStrings").ChildNodes.Item(x - 1)
                 Dim tmp_string As String = node.InnerText
                 Dim tmp_char As Integer = -1
-                If node.Attributes.Item("MaxLength").Value <> "" Then
-                    tmp_char = Convert.ToInt32(node.Attributes.Item("MaxLength").Value)
+                If node.Attributes.ItemOf("MaxLength").Value <> "" Then
+                    tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
-                Dim tmp_charstring As String = node.Attributes.Item("Characters").Value
+                Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
                 Dim tmp_stringValue As New stringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
                 ReferenceBusstopList.Add(tmp_stringValue)
             Next
@@ -713,5 +704,374 @@ Partial Public Class Form1
         End Try
     End Sub
 
+
+    Private Sub CreateNewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreateNewToolStripMenuItem.Click, cmdNFNew.Click
+        CreateHofFile()
+    End Sub
+
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSave.Click
+        ' A new file has no path yet, so it goes to Save As.
+        If String.IsNullOrEmpty(HOFPath) Then
+            SaveAs()
+        ElseIf Not SaveHOF(HOFPath) Then
+            MessageBox.Show("The file could not be saved.", "Saving Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End If
+    End Sub
+
+    Private Sub mnuSaveAs_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSaveAs.Click
+        SaveAs()
+    End Sub
+
+    Private Sub DebugWindowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDebug.Click
+        ' The debug window stays open beside the main window and closes with it.
+        Debug.Owner = Me
+        Debug.Show()
+        Debug.Activate()
+    End Sub
+
+    Private Sub mnuClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuClose.Click
+        If ChangedSinceSaving = True Then
+            If MessageBox.Show("Recent changes of this HOF file will not be saved if you close it. Do you want to continue though?", _
+                               "File Opened", MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.No Then
+                Exit Sub
+            End If
+        End If
+        ClearFileData()
+        ChangedSinceSaving = False
+        lblSaveChangings.Visible = False
+        mnuSave.Enabled = False
+        mnuClose.Enabled = False
+        mnuSaveAs.Enabled = False
+        mnuDebug.Enabled = False
+        FileOpened = False
+        HOFPath = ""
+        Me.Text = "HOF Creator " & Version
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        Me.Close()
+    End Sub
+
+    Private Sub timerHideSaved_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timerHideSaved.Tick
+        lblSaveDone.Visible = False
+        timerHideSaved.Stop()
+    End Sub
+
+    Private Sub timerEraseCtrl_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timerEraseCtrl.Tick
+        ' A KeyUp that never arrives (the key released in another window) would otherwise leave the
+        ' flags set.
+        ControlPressed = False
+        ShiftPressed = False
+    End Sub
+
+    Private Sub ShowTipOnFieldsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowTipOnFieldsToolStripMenuItem.Click
+        ShowTipOnFieldsToolStripMenuItem.Checked = Not ShowTipOnFieldsToolStripMenuItem.Checked
+        tipExplanations.Active = ShowTipOnFieldsToolStripMenuItem.Checked
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
+        MessageBox.Show("HOF Creator" & vbNewLine & "Version " & Version, "About", MessageBoxButtons.OK, MessageBoxIcon.Information)
+    End Sub
+
+    Private Sub DevelopersWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DevelopersWebsiteToolStripMenuItem.Click
+        Process.Start("http://www.busdisplay.example")
+    End Sub
+
+    Private Sub OMSIWebsiteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OMSIWebsiteToolStripMenuItem.Click
+        Process.Start("http://www.bus-simulator.example")
+    End Sub
+
+    Private Sub OMSIForumToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OMSIForumToolStripMenuItem.Click
+        Process.Start("http://forum.bus-simulator.example")
+    End Sub
+
+    ' --- Termini tab ---
+
+    Private Function CopyStringList(ByVal referenceList As List(Of StringValue)) As List(Of StringValue)
+        'Gives a new item its own empty value for each string of the template
+        Dim newList As New List(Of StringValue)
+        For Each refString As StringValue In referenceList
+            newList.Add(New StringValue(refString.StringProperty, "", refString.MaxChar, refString.FontVariant))
+        Next
+        Return newList
+    End Function
+
+    Private Sub Swap(Of T)(ByVal list As List(Of T), ByVal first As Integer, ByVal second As Integer)
+        Dim item As T = list(first)
+        list(first) = list(second)
+        list(second) = item
+    End Sub
+
+    Private Sub MarkChanged()
+        ChangedSinceSaving = True
+        lblSaveChangings.Visible = True
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Termini.Add(New Terminus("<New Terminus>", "", False, CopyStringList(ReferenceTerminusList)))
+        LastTerminiIndex = Termini.Count - 1
+        MarkChanged()
+        ReloadTermini()
+    End Sub
+
+    Private Sub cmdRemoveTerminus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveTerminus.Click
+        Termini.RemoveAt(LastTerminiIndex)
+        LastTerminiIndex = -1
+        MarkChanged()
+        ReloadTermini()
+    End Sub
+
+    Private Sub MoveTerminus(ByVal target As Integer)
+        Swap(Termini, LastTerminiIndex, target)
+        LastTerminiIndex = target
+        MarkChanged()
+        ReloadTermini()
+    End Sub
+
+    Private Sub cmdTermUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTermUp.Click
+        MoveTerminus(LastTerminiIndex - 1)
+    End Sub
+
+    Private Sub cmdTermDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdTermDown.Click
+        MoveTerminus(LastTerminiIndex + 1)
+    End Sub
+
+    ' --- Bus Stops tab ---
+
+    Private Sub cmdAddBusstop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddBusstop.Click
+        BusStops.Add(New Busstop("<New Bus Stop>", CopyStringList(ReferenceBusstopList)))
+        LastStopIndex = BusStops.Count - 1
+        MarkChanged()
+        ReloadBusstops()
+    End Sub
+
+    Private Sub cmdRemoveBusstop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRemoveBusstop.Click
+        ' Route.Stations holds indices into BusStops: every route drops the removed stop, and the
+        ' stops behind it move down by one.
+        Dim removed As Integer = LastStopIndex
+        For Each r As Route In Routes
+            r.Stations.RemoveAll(Function(index) index = removed)
+            For k As Integer = 0 To r.Stations.Count - 1
+                If r.Stations(k) > removed Then r.Stations(k) -= 1
+            Next
+        Next
+        BusStops.RemoveAt(removed)
+        LastStopIndex = -1
+        MarkChanged()
+        ReloadBusstops()
+    End Sub
+
+    Private Sub MoveBusstop(ByVal target As Integer)
+        ' The routes follow the two stops to their new indices.
+        For Each r As Route In Routes
+            For k As Integer = 0 To r.Stations.Count - 1
+                If r.Stations(k) = LastStopIndex Then
+                    r.Stations(k) = target
+                ElseIf r.Stations(k) = target Then
+                    r.Stations(k) = LastStopIndex
+                End If
+            Next
+        Next
+        Swap(BusStops, LastStopIndex, target)
+        LastStopIndex = target
+        MarkChanged()
+        ReloadBusstops()
+    End Sub
+
+    Private Sub cmdStopUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStopUp.Click
+        MoveBusstop(LastStopIndex - 1)
+    End Sub
+
+    Private Sub cmdStopDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStopDown.Click
+        MoveBusstop(LastStopIndex + 1)
+    End Sub
+
+    Private Sub listBusstops_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listBusstops.SelectedIndexChanged
+        LastStopIndex = listBusstops.SelectedIndex
+        If LastStopIndex > -1 Then LoadBusstopFields() Else CleanBusstopFields()
+    End Sub
+
+    Private Sub txtBusstopName_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBusstopName.KeyDown
+        ' Moving focus away commits the name through txtBusstopName_LostFocus.
+        If e.KeyCode = Keys.Return Then lviBusstopStringValues.Focus()
+    End Sub
+
+    Private Sub txtBusstopName_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBusstopName.LostFocus
+        Try
+            BusStops(LastStopIndex).BusStop = txtBusstopName.Text
+            MarkChanged()
+            ReloadBusstops()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Function EditStringValue(ByVal currentString As StringValue) As Boolean
+        'Shows the string in the Edit String Value dialog and keeps the value the user accepts
+        StringEdit.Value = currentString.Value
+        StringEdit.FontVariant = currentString.FontVariant
+        StringEdit.CurrentString = currentString.StringProperty
+        StringEdit.CharacterAmount = currentString.MaxChar
+        StringEdit.ShowDialog()
+        If StringEdit.DialogResult <> Windows.Forms.DialogResult.OK Then Return False
+        MarkChanged()
+        currentString.Value = StringEdit.Value
+        Return True
+    End Function
+
+    Private Sub lviBusstopStringValues_ItemActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles lviBusstopStringValues.ItemActivate
+        If lviBusstopStringValues.SelectedIndices.Count < 1 Then Exit Sub
+        If EditStringValue(BusStops.Item(LastStopIndex).StringList.Item(lviBusstopStringValues.SelectedIndices.Item(0))) Then LoadBusstopFields()
+    End Sub
+
+    Private Sub linkStopAssist_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkStopAssist.LinkClicked
+        'Walks all strings of the current bus stop; Cancel stops the walk
+        For Each currentString As StringValue In BusStops.Item(LastStopIndex).StringList
+            If Not EditStringValue(currentString) Then Exit For
+        Next
+        LoadBusstopFields()
+    End Sub
+
+    ' --- Routes tab ---
+
+    Private Sub ReloadRoutes()
+        'Fills the Routes tab with the current routes, termini and bus stops, keeping the selections
+        Dim selectedRoute As Integer = LastRouteIndex
+        Dim selectedAvStop As Integer = AVStopIndex
+        listRoutes.Items.Clear()
+        cboRouteTerminus.Items.Clear()
+        listAvStops.Items.Clear()
+
+        For i As Integer = 0 To Routes.Count - 1
+            listRoutes.Items.Add("Line " & Routes(i).Line & ", Route " & Routes(i).RouteNumber & ": " & GetRouteDescription(i))
+        Next
+        For Each terminus As Terminus In Termini
+            cboRouteTerminus.Items.Add(terminus.Name)
+        Next
+        For Each stop_ As Busstop In BusStops
+            listAvStops.Items.Add(stop_.BusStop)
+        Next
+
+        If selectedAvStop >= listAvStops.Items.Count Then selectedAvStop = -1
+        listAvStops.SelectedIndex = selectedAvStop
+        AVStopIndex = selectedAvStop
+        LastRouteIndex = selectedRoute
+        listRoutes.SelectedIndex = selectedRoute
+        LoadRouteFields()
+    End Sub
+
+    Private Sub LoadRouteFields()
+        'Shows the selected route in the fields, or cleans and locks them when no route is selected
+        listRouteStops.Items.Clear()
+        If LastRouteIndex < 0 Then
+            txtLine.Text = ""
+            txtRoute.Text = ""
+            cboRouteTerminus.SelectedIndex = -1
+            grpRouteEdit.Enabled = False
+            cmdRouteRemove.Enabled = False
+        Else
+            Dim currentRoute As Route = Routes.Item(LastRouteIndex)
+            txtLine.Text = currentRoute.Line
+            txtRoute.Text = currentRoute.RouteNumber
+            cboRouteTerminus.SelectedIndex = Termini.FindIndex(Function(t) t.IBISCode = currentRoute.DestinationCode)
+            For Each bsindex As Integer In currentRoute.Stations
+                listRouteStops.Items.Add(BusStops(bsindex).BusStop)
+            Next
+            grpRouteEdit.Enabled = True
+            cmdRouteRemove.Enabled = True
+        End If
+        listRouteStops_SelectedIndexChanged(Nothing, Nothing)
+    End Sub
+
+    Private Sub listRoutes_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listRoutes.SelectedIndexChanged
+        LastRouteIndex = listRoutes.SelectedIndex
+        LoadRouteFields()
+    End Sub
+
+    Private Sub cmdRouteAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRouteAdd.Click
+        Routes.Add(New Route("", "", New List(Of Integer)))
+        LastRouteIndex = Routes.Count - 1
+        MarkChanged()
+        ReloadRoutes()
+    End Sub
+
+    Private Sub cmdRouteRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRouteRemove.Click
+        Routes.RemoveAt(LastRouteIndex)
+        LastRouteIndex = -1
+        MarkChanged()
+        ReloadRoutes()
+    End Sub
+
+    Private Sub txtLine_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtLine.KeyDown, txtRoute.KeyDown
+        ' Moving focus away commits the value through txtLine_LostFocus.
+        If e.KeyCode = Keys.Return Then listAvStops.Focus()
+    End Sub
+
+    Private Sub txtLine_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtLine.LostFocus, txtRoute.LostFocus
+        Try
+            Routes(LastRouteIndex).Line = txtLine.Text
+            Routes(LastRouteIndex).RouteNumber = txtRoute.Text
+            MarkChanged()
+            ReloadRoutes()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub cboRouteTerminus_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboRouteTerminus.SelectedIndexChanged
+        ' LoadRouteFields selects the route's own terminus, which changes nothing.
+        If LastRouteIndex < 0 Or cboRouteTerminus.SelectedIndex < 0 Then Exit Sub
+        Dim destinationCode As String = Termini(cboRouteTerminus.SelectedIndex).IBISCode
+        If Routes(LastRouteIndex).DestinationCode <> destinationCode Then
+            Routes(LastRouteIndex).DestinationCode = destinationCode
+            MarkChanged()
+        End If
+    End Sub
+
+    Private Sub listAvStops_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listAvStops.SelectedIndexChanged
+        AVStopIndex = listAvStops.SelectedIndex
+    End Sub
+
+    Private Sub listAvStops_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles listAvStops.KeyDown
+        If e.KeyCode = Keys.Return Then cmdAddStopToRoute_Click(Nothing, Nothing)
+    End Sub
+
+    Private Sub ReloadRouteStops(ByVal selectedStop As Integer)
+        'Shows the changed stops of the current route and selects the given one
+        MarkChanged()
+        ReloadRoutes()
+        listRouteStops.SelectedIndex = selectedStop
+    End Sub
+
+    Private Sub cmdAddStopToRoute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddStopToRoute.Click
+        If AVStopIndex < 0 Then Exit Sub
+        Routes(LastRouteIndex).Stations.Add(AVStopIndex)
+        ReloadRouteStops(-1)
+    End Sub
+
+    Private Sub listRouteStops_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listRouteStops.SelectedIndexChanged
+        ' The first stop cannot move up and the last cannot move down.
+        Dim selectedStop As Integer = listRouteStops.SelectedIndex
+        cmdRouteStopRemove.Enabled = selectedStop > -1
+        cmdRouteStopUp.Enabled = selectedStop > 0
+        cmdRouteStopDown.Enabled = selectedStop > -1 And selectedStop < listRouteStops.Items.Count - 1
+    End Sub
+
+    Private Sub cmdRouteStopRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRouteStopRemove.Click
+        Routes(LastRouteIndex).Stations.RemoveAt(listRouteStops.SelectedIndex)
+        ReloadRouteStops(-1)
+    End Sub
+
+    Private Sub cmdRouteStopUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRouteStopUp.Click
+        Dim selectedStop As Integer = listRouteStops.SelectedIndex
+        Swap(Routes(LastRouteIndex).Stations, selectedStop, selectedStop - 1)
+        ReloadRouteStops(selectedStop - 1)
+    End Sub
+
+    Private Sub cmdRouteStopDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRouteStopDown.Click
+        Dim selectedStop As Integer = listRouteStops.SelectedIndex
+        Swap(Routes(LastRouteIndex).Stations, selectedStop, selectedStop + 1)
+        ReloadRouteStops(selectedStop + 1)
+    End Sub
 
 End Class

@@ -166,4 +166,14 @@ Module Save
         End If
     End Sub
 
+    ''' <summary>
+    ''' Describes route i by its first and last stop ("first >> last"), or as empty while it has no
+    ''' stops.
+    ''' </summary>
+    Public Function GetRouteDescription(ByVal i As Integer) As String
+        Dim stations As List(Of Integer) = Form1.Routes(i).Stations
+        If stations.Count = 0 Then Return ""
+        Return Form1.BusStops(stations(0)).BusStop & " >> " & Form1.BusStops(stations(stations.Count - 1)).BusStop
+    End Function
+
 End Module
