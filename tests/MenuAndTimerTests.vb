@@ -31,7 +31,7 @@ Public Class MenuAndTimerTests
     End Sub
 
     <Fact>
-    Public Sub TheTipsItemSwitchesTheTooltipsOffAndOn()
+    Public Sub TheHelpMenuSwitchesTheTooltipsAndTellsTheVersion()
         Ui.Run(Sub()
                    Ui.NewMainForm()
                    Dim main As Form1 = Ui.MainForm()
@@ -39,7 +39,30 @@ Public Class MenuAndTimerTests
                    Assert.False(main.ShowTipOnFieldsToolStripMenuItem.Checked Or main.tipExplanations.Active)
                    main.ShowTipOnFieldsToolStripMenuItem.PerformClick()
                    Assert.True(main.ShowTipOnFieldsToolStripMenuItem.Checked And main.tipExplanations.Active)
+
+                   Dim about As List(Of String) = Ui.ReplyMessage("About", DialogResult.OK)
+                   main.AboutToolStripMenuItem.PerformClick()
+                   Assert.Contains("Version 1.0", Assert.Single(about))
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TheGeneralTabsServiceTripMarksTheFileChangedAndIsSavedWithNameAndComment()
+        Dim saved As String = ""
+        Ui.Run(Sub()
+                   Dim main As Form1 = Ui.OpenDepot()
+                   Assert.False(main.lblSaveChangings.Visible)
+                   main.cboServiceTrip.SelectedItem = "Main Station"
+                   Assert.True(main.lblSaveChangings.Visible And main.ChangedSinceSaving)
+                   main.txtName.Text = "North Depot"
+                   main.txtAuthorsText.Text = "Rewritten comment"
+                   main.mnuSave.PerformClick()
+                   Assert.False(main.lblSaveChangings.Visible)
+                   saved = File.ReadAllText(main.HOFPath)
+               End Sub)
+        Assert.Contains("#####COMMENT#####" & vbCrLf & "Rewritten comment" & vbCrLf & "#####ENDCOMMENT#####", saved)
+        Assert.Contains("[name]" & vbCrLf & "North Depot" & vbCrLf, saved)
+        Assert.Contains("[servicetrip]" & vbCrLf & "Main Station" & vbCrLf, saved)
     End Sub
 
     <Fact>

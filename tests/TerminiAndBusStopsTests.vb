@@ -28,6 +28,11 @@ Public Class TerminiAndBusStopsTests
                    Ui.Raise(main.txtTerminusName, "OnLostFocus", EventArgs.Empty)
                    Assert.Equal("Depot,Main Station,Airport|Depot,Main Station,Airport", Names(main))
 
+                   main.txtTerminusIBISCode.Text = "456"
+                   Ui.Raise(main.txtTerminusIBISCode, "OnLostFocus", EventArgs.Empty)
+                   main.checkTerminusAllExit.Checked = True
+                   Assert.Equal("456|True", added.IBISCode & "|" & added.AllExit)
+
                    main.cmdTermUp.PerformClick()
                    Assert.Equal("Depot,Airport,Main Station|Depot,Airport,Main Station", Names(main))
                    Assert.Equal(1, main.listTermini.SelectedIndex)
@@ -40,6 +45,40 @@ Public Class TerminiAndBusStopsTests
                    main.cmdRemoveTerminus.PerformClick()
                    Assert.Equal("Airport,Main Station|Airport,Main Station", Names(main))
                    Assert.False(main.grpTerminusEdit.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TerminusStringsAreEditedOneAtATimeOrAllInTurn()
+        Ui.Run(Sub()
+                   Dim main As Form1 = Ui.OpenDepot()
+                   main.TabControl1.SelectedTab = main.TabPage2
+                   main.listTermini.SelectedIndex = 1
+                   Dim field As String = ""
+                   Ui.Reply(Of StringEdit)(Function(d) True,
+                                           Sub(d)
+                                               field = d.lblStringName.Text & "|" & d.lblFont.Text & "|" & d.panNoMask.Visible & "|" & d.txtValueUnlimited.Text
+                                               d.txtValueUnlimited.Text = "Main Station Bus Terminal"
+                                               d.Button1.PerformClick()
+                                           End Sub)
+                   main.lvTerminusStrings.Items(1).Selected = True
+                   Ui.Raise(main.lvTerminusStrings, "OnItemActivate", EventArgs.Empty)
+                   Assert.Equal("Front Display, Line 1||True|Main Station", field)
+                   Assert.Equal("Main Station Bus Terminal", main.Termini(1).StringList(1).Value)
+
+                   Dim typedValues As String() = {"main stn", "", "via Harbour"}
+                   For i As Integer = 0 To typedValues.Length - 1
+                       Dim typed As String = typedValues(i)
+                       Dim stringName As String = main.ReferenceTerminusList(i).StringProperty
+                       Ui.Reply(Of StringEdit)(Function(d) d.CurrentString = stringName,
+                                               Sub(d)
+                                                   d.MaskedTextBox1.Text = typed
+                                                   d.txtValueUnlimited.Text = typed
+                                                   d.Button1.PerformClick()
+                                               End Sub)
+                   Next
+                   Ui.Raise(main.linkTerminusAssist, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(main.linkTerminusAssist.Links(0)))
+                   Assert.Equal({"MAIN STN", "", "via Harbour"}, main.Termini(1).StringList.Select(Function(s) s.Value))
                End Sub)
     End Sub
 
