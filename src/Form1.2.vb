@@ -749,6 +749,10 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
+        ' The debug window belongs to the main window and is closed with it, so the program ends.
+        For Each ownedWindow As Form In Me.OwnedForms
+            ownedWindow.Close()
+        Next
         Me.Close()
     End Sub
 

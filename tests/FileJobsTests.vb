@@ -29,6 +29,18 @@ Public Class FileJobsTests
     End Sub
 
     <Fact>
+    Public Sub ExitClosesTheMainWindowAndTheDebugWindowWithIt()
+        Ui.Run(Sub()
+                   Dim main As Form1 = Ui.OpenDepot()
+                   main.mnuDebug.PerformClick()
+                   Dim window As Debug = Global.HOF_Creator.My.MyProject.Forms.Debug
+                   Assert.True(window.Visible)
+                   main.ExitToolStripMenuItem.PerformClick()
+                   Assert.True(main.IsDisposed And window.IsDisposed)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub CreateNewListsTheShippedTemplateAndStartsAnEmptyFile()
         Ui.Run(Sub()
                    Ui.NewMainForm()
