@@ -609,38 +609,14 @@ Partial Public Class Form1
 
         ' List view rows are built in StringList order, so the selected row index is also the
         ' StringList index.
-        Dim currentString As StringValue = Termini.Item(LastTerminiIndex).StringList.Item(lvTerminusStrings.SelectedIndices.Item(0))
-        StringEdit.Value = currentString.Value
-        StringEdit.FontVariant = currentString.FontVariant
-        StringEdit.CurrentString = currentString.StringProperty
-        StringEdit.CharacterAmount = currentString.MaxChar
-        StringEdit.ShowDialog()
-        If StringEdit.DialogResult = Windows.Forms.DialogResult.OK Then
-            ChangedSinceSaving = True
-            lblSaveChangings.Visible = True
-
-            Termini.Item(LastTerminiIndex).StringList.Item(lvTerminusStrings.SelectedIndices.Item(0)).Value = StringEdit.Value
-            LoadTerminusFields()
-        End If
+        If EditStringValue(Termini.Item(LastTerminiIndex).StringList.Item(lvTerminusStrings.SelectedIndices.Item(0))) Then LoadTerminusFields()
     End Sub
 
     Private Sub linkTerminusAssist_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkTerminusAssist.LinkClicked
         'Prints out all Strings of the current Terminus chained into each other - so the user can edit them correctly
         For Each currentString As StringValue In Termini.Item(LastTerminiIndex).StringList
-            StringEdit.Value = currentString.Value
-            StringEdit.FontVariant = currentString.FontVariant
-            StringEdit.CurrentString = currentString.StringProperty
-            StringEdit.CharacterAmount = currentString.MaxChar
-            StringEdit.ShowDialog()
-            If StringEdit.DialogResult = Windows.Forms.DialogResult.OK Then
-                ChangedSinceSaving = True
-                lblSaveChangings.Visible = True
-
-                currentString.Value = StringEdit.Value
-            Else
-                ' Cancel stops the walk. Values accepted before it stay in place.
-                Exit For
-            End If
+            ' Cancel stops the walk. Values accepted before it stay in place.
+            If Not EditStringValue(currentString) Then Exit For
         Next
         LoadTerminusFields()
     End Sub
@@ -929,7 +905,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub linkStopAssist_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkStopAssist.LinkClicked
-        'Walks all strings of the current bus stop; Cancel stops the walk
+        'Walks all strings of the current bus stop, as linkTerminusAssist_LinkClicked does
         For Each currentString As StringValue In BusStops.Item(LastStopIndex).StringList
             If Not EditStringValue(currentString) Then Exit For
         Next
