@@ -923,7 +923,7 @@ Partial Public Class Form1
         listAvStops.Items.Clear()
 
         For i As Integer = 0 To Routes.Count - 1
-            listRoutes.Items.Add("Line " & Routes(i).Line & ", Route " & Routes(i).RouteNumber & ": " & GetRouteDescription(i))
+            listRoutes.Items.Add(GetRouteTitle(i))
         Next
         For Each terminus As Terminus In Termini
             cboRouteTerminus.Items.Add(terminus.Name)

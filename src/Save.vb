@@ -85,7 +85,7 @@ Module Save
             txt += " TRIPS / ROUTES" & vbCrLf
             txt += "######################################" & vbCrLf & vbCrLf & vbCrLf
             For i As Integer = 0 To Form1.Routes.Count - 1
-                txt += "Line " & Form1.Routes(i).Line & ", Route " & Form1.Routes(i).RouteNumber & ": " & GetRouteDescription(i) & vbCrLf
+                txt += GetRouteTitle(i) & vbCrLf
                 txt += "----------------------------------------------------------------------" & vbCrLf & vbCrLf
 
                 txt += "[infosystem_trip]" & vbCrLf
@@ -174,6 +174,13 @@ Module Save
         Dim stations As List(Of Integer) = Form1.Routes(i).Stations
         If stations.Count = 0 Then Return ""
         Return Form1.BusStops(stations(0)).BusStop & " >> " & Form1.BusStops(stations(stations.Count - 1)).BusStop
+    End Function
+
+    ''' <summary>
+    ''' Names route i as the file's comment line and the Routes tab's list name it.
+    ''' </summary>
+    Public Function GetRouteTitle(ByVal i As Integer) As String
+        Return "Line " & Form1.Routes(i).Line & ", Route " & Form1.Routes(i).RouteNumber & ": " & GetRouteDescription(i)
     End Function
 
 End Module
