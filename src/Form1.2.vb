@@ -177,7 +177,8 @@ Partial Public Class Form1
             mnuDebug.Enabled = True
             FileOpened = True
         Catch ex As Exception
-            'An error occured
+            MessageBox.Show("An error occured while reading the template file. Please make sure that the structure of this file is correct.", _
+                            "Reading Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 
@@ -188,9 +189,9 @@ Partial Public Class Form1
         ' leaves the lists empty and the tabs hidden, not the previous file.
         ClearFileData()
 
+        Dim fireFox As System.IO.FileStream = Nothing
         Try
             Dim templatePath, tmpString, tmpAuthorText As String
-            Dim fireFox As System.IO.FileStream
 
             'Templatefield-reader:
             Dim TemplateName As String
@@ -263,7 +264,8 @@ Partial Public Class Form1
                 tmpString = loadStream.ReadLine
                 If tmpString = "#####COMMENT#####" Then
                     moveOn = False
-                    While moveOn = False
+                    ' Without an end marker the comment runs to the end of the file.
+                    While moveOn = False And Not loadStream.EndOfStream
                         tmpString = loadStream.ReadLine
                         If tmpString = "#####ENDCOMMENT#####" Then
                             moveOn = True
@@ -439,6 +441,9 @@ Partial Public Class Form1
         Catch ex As Exception
             MessageBox.Show("An error occured while reading the selected HOF file. Please make sure that the structure of this file is correct.", _
                             "Reading Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            ' An early Exit Sub or an error closes the file too.
+            If fireFox IsNot Nothing Then fireFox.Close()
         End Try
 
     End Sub
@@ -670,8 +675,11 @@ Partial Public Class Form1
     Private Sub checkTerminusAllExit_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles checkTerminusAllExit.CheckedChanged
         Try
             ' This handler also runs when LoadTerminusFields or CleanTerminusFields set Checked
-            ' from code. The value from LoadTerminusFields is the one just read, and setting it
-            ' again raises no second event. This path does not set ChangedSinceSaving.
+            ' from code. CleanTerminusFields runs with no terminus selected in the list, so nothing
+            ' is written then. The value from LoadTerminusFields is the one just read, so it changes
+            ' nothing and does not mark the file as changed.
+            If listTermini.SelectedIndex < 0 Then Exit Sub
+            If Termini(LastTerminiIndex).AllExit <> checkTerminusAllExit.Checked Then MarkChanged()
             Termini(LastTerminiIndex).AllExit = checkTerminusAllExit.Checked
             LoadTerminusFields()
 

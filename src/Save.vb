@@ -10,8 +10,8 @@ Module Save
     ''' exception anywhere returns False and nothing is reported here.
     ''' </summary>
     Public Function SaveHOF(ByVal FileName As String)
+        Dim sw As FileStream = Nothing
         Try
-            Dim sw As FileStream
             Dim txt As String = ""
 
             txt = "#####TEMPLATE FILE#####" & vbCrLf
@@ -139,6 +139,12 @@ Module Save
             SaveHOF = True
 
         Catch ex As Exception
+            ' A write that fails partway closes the file again, so it does not stay locked. The
+            ' close can fail on the same error.
+            Try
+                If sw IsNot Nothing Then sw.Close()
+            Catch
+            End Try
             SaveHOF = False
         End Try
     End Function

@@ -113,6 +113,8 @@ Public Class FileJobsTests
         File.WriteAllLines(missingTemplate, {lines(0), "Gone.xml"}.Concat(lines.Skip(2)))
         Dim unreadable As String = Path.Combine(folder, "unreadable.hof")
         File.WriteAllLines(unreadable, {lines(0), lines(1), "[infosystem_trip]", "701"})
+        Dim unended As String = Path.Combine(folder, "unended.hof")
+        File.WriteAllLines(unended, lines.Take(6))
 
         Ui.Run(Sub()
                    Ui.NewMainForm()
@@ -141,6 +143,11 @@ Public Class FileJobsTests
                                      End Sub)
                    Ui.OpenFile(missingTemplate)
                    Assert.Equal(3, Ui.MainForm().BusStops.Count)
+
+                   ' A comment block without its end marker ends with the file.
+                   Ui.NewMainForm()
+                   Ui.OpenFile(unended)
+                   Assert.Equal("Depot of the test town" & vbNewLine & "Second line", Ui.MainForm().txtAuthorsText.Text)
 
                    Ui.NewMainForm()
                    Dim reported As List(Of String) = Ui.ReplyMessage("Reading Error", DialogResult.OK)

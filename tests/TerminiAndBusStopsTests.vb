@@ -40,8 +40,12 @@ Public Class TerminiAndBusStopsTests
                    main.cmdTermDown.PerformClick()
                    Assert.Equal("Depot,Airport,Main Station|Depot,Airport,Main Station", Names(main))
                    Assert.Equal(1, main.listTermini.SelectedIndex)
+                   Assert.True(added.AllExit)
 
+                   ' Depot has all-exit set, and committing its name keeps it.
                    main.listTermini.SelectedIndex = 0
+                   Ui.Raise(main.txtTerminusName, "OnLostFocus", EventArgs.Empty)
+                   Assert.True(main.Termini(0).AllExit And main.checkTerminusAllExit.Checked)
                    main.cmdRemoveTerminus.PerformClick()
                    Assert.Equal("Airport,Main Station|Airport,Main Station", Names(main))
                    Assert.False(main.grpTerminusEdit.Enabled)
