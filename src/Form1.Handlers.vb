@@ -1,7 +1,6 @@
 Imports System.IO
 
 Partial Public Class Form1
-    Inherits System.Windows.Forms.Form
 
     Private Sub Form1_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' Ctrl and Shift are tracked as flags between KeyDown and KeyUp, because the letter key

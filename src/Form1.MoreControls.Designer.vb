@@ -1,5 +1,4 @@
 Partial Class Form1
-    Inherits System.Windows.Forms.Form
 
     Friend WithEvents txtTerminusName As System.Windows.Forms.TextBox
     Friend WithEvents Label14 As System.Windows.Forms.Label
