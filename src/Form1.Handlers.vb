@@ -134,7 +134,7 @@ Partial Public Class Form1
                     tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
                 Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                Dim tmp_stringValue As New stringValue(tmp_string, ReadChars, tmp_char, tmp_charstring)
+                Dim tmp_stringValue As New StringValue(tmp_string, ReadChars, tmp_char, tmp_charstring)
                 ReferenceTerminusList.Add(tmp_stringValue)
             Next
 
@@ -150,7 +150,7 @@ Partial Public Class Form1
                     tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
                 Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                Dim tmp_stringValue As New stringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
+                Dim tmp_stringValue As New StringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
                 ReferenceBusstopList.Add(tmp_stringValue)
             Next
 
@@ -188,7 +188,7 @@ Partial Public Class Form1
         ' leaves the lists empty and the tabs hidden, not the previous file.
         ClearFileData()
 
-        Dim fireFox As System.IO.FileStream = Nothing
+        Dim hofStream As System.IO.FileStream = Nothing
         Try
             Dim templatePath, tmpString, tmpAuthorText As String
 
@@ -200,7 +200,7 @@ Partial Public Class Form1
 
             Dim terminusAmount, BusstopAmount As Integer
 
-            fireFox = New FileStream(HofFile, FileMode.Open, FileAccess.Read)
+            hofStream = New FileStream(HofFile, FileMode.Open, FileAccess.Read)
             terminusAmount = 0
             BusstopAmount = 0
             TemplateName = ""
@@ -208,7 +208,7 @@ Partial Public Class Form1
             tmpAuthorText = ""
             ' Encoding.Default is the system ANSI code page, so the file is read as that code page
             ' and not as UTF-8.
-            Dim loadStream As New IO.StreamReader(fireFox, System.Text.Encoding.Default)
+            Dim loadStream As New IO.StreamReader(hofStream, System.Text.Encoding.Default)
             tmpString = loadStream.ReadLine
             ' The file starts with a header line and then the template file name, which is
             ' resolved against the templates folder beside the executable. Both lines are read
@@ -289,12 +289,12 @@ Partial Public Class Form1
                 If tmpString.Trim = "[addterminus]" Or tmpString.Trim = "[addterminus_allexit]" Then
                     Dim tmp_IBIScode, tmp_name, readChars As String
 
-                    tmp_name = loadStream.ReadLine
                     tmp_IBIScode = loadStream.ReadLine
-                    Dim tmp_stringList As New List(Of stringValue)
+                    tmp_name = loadStream.ReadLine
+                    Dim tmp_stringList As New List(Of StringValue)
                     Dim x As Integer
                     Dim node As Xml.XmlNode
-                    ' Each terminus block holds its name, its IBIS code and then exactly
+                    ' Each terminus block holds its IBIS code, its name and then exactly
                     ' terminusAmount lines, one per TerminusStrings entry in template order. A
                     ' template with a different entry count shifts every later line, so the file
                     ' and template must match.
@@ -307,7 +307,7 @@ Partial Public Class Form1
                             tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                         End If
                         Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                        Dim tmp_stringValue As New stringValue(tmp_string, readChars, tmp_char, tmp_charstring)
+                        Dim tmp_stringValue As New StringValue(tmp_string, readChars, tmp_char, tmp_charstring)
                         tmp_stringList.Add(tmp_stringValue)
                     Next
                     Dim AllExit As Boolean = False
@@ -315,14 +315,14 @@ Partial Public Class Form1
                     If tmpString.Contains("_allexit]") Then
                         AllExit = True
                     End If
-                    Dim terminus As New Terminus(tmp_IBIScode, tmp_name, AllExit, tmp_stringList)
+                    Dim terminus As New Terminus(tmp_name, tmp_IBIScode, AllExit, tmp_stringList)
                     Termini.Add(terminus)
                 End If
 
                 If tmpString.Trim = "[addbusstop]" Then
                     Dim tmp_busstopName As String
                     tmp_busstopName = loadStream.ReadLine
-                    Dim tmp_busstopStrings As New List(Of stringValue)
+                    Dim tmp_busstopStrings As New List(Of StringValue)
                     Dim readChars2 As String
                     Dim x As Integer
                     Dim node As Xml.XmlNode
@@ -337,7 +337,7 @@ Partial Public Class Form1
                             tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                         End If
                         Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                        Dim tmp_stringValue As New stringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
+                        Dim tmp_stringValue As New StringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
                         tmp_busstopStrings.Add(tmp_stringValue)
                     Next
 
@@ -347,9 +347,9 @@ Partial Public Class Form1
 
                 If tmpString.StartsWith("[infosystem_trip]") Then
                     'New Route is added:
-                    Dim tmp_routeNumber As String = loadStream.ReadLine
+                    Dim tmp_lineAndRouteCode As String = loadStream.ReadLine
                     loadStream.ReadLine() 'Line for pattern number, although now within route number
-                    Dim tmp_routeOrigin As String = loadStream.ReadLine
+                    Dim tmp_destinationCode As String = loadStream.ReadLine
                     Dim tmp_routeIndexList As New List(Of Integer)
                     Dim startReading As Boolean = False
                     Dim stopAmount As Integer
@@ -375,12 +375,12 @@ Partial Public Class Form1
                     Next
 
                     'Create new instance of Route-Object
-                    Dim newRoute As New Route(tmp_routeNumber, tmp_routeOrigin, tmp_routeIndexList)
+                    Dim newRoute As New Route(tmp_lineAndRouteCode, tmp_destinationCode, tmp_routeIndexList)
                     Routes.Add(newRoute)
                 End If
             End While
             loadStream.Close()
-            fireFox.Close()
+            hofStream.Close()
 
             ' The reference lists hold one entry per template string with an empty value, in
             ' template order. They are rebuilt from the same template the file was read with.
@@ -395,7 +395,7 @@ Partial Public Class Form1
                     tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
                 Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                Dim tmp_stringValue As New stringValue(tmp_string, tmp_readChars, tmp_char, tmp_charstring)
+                Dim tmp_stringValue As New StringValue(tmp_string, tmp_readChars, tmp_char, tmp_charstring)
                 ReferenceTerminusList.Add(tmp_stringValue)
             Next
 
@@ -411,7 +411,7 @@ Partial Public Class Form1
                     tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
                 Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                Dim tmp_stringValue As New stringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
+                Dim tmp_stringValue As New StringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
                 ReferenceBusstopList.Add(tmp_stringValue)
             Next
 
@@ -442,7 +442,7 @@ Partial Public Class Form1
                             "Reading Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             ' An early Exit Sub or an error closes the file too.
-            If fireFox IsNot Nothing Then fireFox.Close()
+            If hofStream IsNot Nothing Then hofStream.Close()
         End Try
 
     End Sub
@@ -535,7 +535,7 @@ Partial Public Class Form1
 
             'Read in all supportFields
             lvTerminusStrings.Items.Clear()
-            For Each val As stringValue In CurrentTerminus.StringList
+            For Each val As StringValue In CurrentTerminus.StringList
                 Dim lvi As ListViewItem
                 Dim lvieTmp() As String = {val.StringProperty, val.Value}
                 lvi = New ListViewItem(lvieTmp)
@@ -580,7 +580,7 @@ Partial Public Class Form1
         txtBusstopName.Text = currentStop.BusStop
 
         lviBusstopStringValues.Items.Clear()
-        For Each val As stringValue In currentStop.StringList
+        For Each val As StringValue In currentStop.StringList
             Dim lvi As ListViewItem
             Dim lvieTmp() As String = {val.StringProperty, val.Value}
             lvi = New ListViewItem(lvieTmp)

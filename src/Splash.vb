@@ -14,7 +14,7 @@ Public Class Splash
         End If
     End Sub
 
-    Private Sub timerWait2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timerWait.Tick
+    Private Sub timerWait_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles timerWait.Tick
         ' The timer is stopped first so a further tick cannot show Form1 a second time.
         Me.timerWait.Stop()
         Form1.Show()
