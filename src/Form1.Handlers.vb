@@ -71,7 +71,6 @@ Partial Public Class Form1
             Dim terminusAmount, busstopAmount As Integer
             Dim x As Integer
             Dim node As Xml.XmlNode
-            Dim ReadChars As String
             Dim ofd As OpenFileDialog
 
             busstopAmount = 0
@@ -124,7 +123,6 @@ Partial Public Class Form1
 
             ReferenceTerminusList.Clear()
             For x = 1 To terminusAmount
-                ReadChars = ""
                 node = doc.DocumentElement.Item("TerminusStrings").ChildNodes.Item(x - 1)
                 Dim tmp_string As String = node.InnerText
                 Dim tmp_char As Integer = -1
@@ -134,7 +132,7 @@ Partial Public Class Form1
                     tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
                 Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                Dim tmp_stringValue As New StringValue(tmp_string, ReadChars, tmp_char, tmp_charstring)
+                Dim tmp_stringValue As New StringValue(tmp_string, "", tmp_char, tmp_charstring)
                 ReferenceTerminusList.Add(tmp_stringValue)
             Next
 
@@ -142,7 +140,6 @@ Partial Public Class Form1
             ReferenceBusstopList.Clear()
             'Busstop String Values
             For x = 1 To busstopAmount
-                Dim readChars2 As String = ""
                 node = doc.DocumentElement.Item("BusstopStrings").ChildNodes.Item(x - 1)
                 Dim tmp_string As String = node.InnerText
                 Dim tmp_char As Integer = -1
@@ -150,7 +147,7 @@ Partial Public Class Form1
                     tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
                 Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                Dim tmp_stringValue As New StringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
+                Dim tmp_stringValue As New StringValue(tmp_string, "", tmp_char, tmp_charstring)
                 ReferenceBusstopList.Add(tmp_stringValue)
             Next
 
@@ -386,7 +383,6 @@ Partial Public Class Form1
             ' template order. They are rebuilt from the same template the file was read with.
             ReferenceTerminusList.Clear()
             For x = 1 To terminusAmount
-                Dim tmp_readChars As String = ""
                 Dim node As Xml.XmlNode
                 node = doc.DocumentElement.Item("TerminusStrings").ChildNodes.Item(x - 1)
                 Dim tmp_string As String = node.InnerText
@@ -395,14 +391,13 @@ Partial Public Class Form1
                     tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
                 Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                Dim tmp_stringValue As New StringValue(tmp_string, tmp_readChars, tmp_char, tmp_charstring)
+                Dim tmp_stringValue As New StringValue(tmp_string, "", tmp_char, tmp_charstring)
                 ReferenceTerminusList.Add(tmp_stringValue)
             Next
 
             're-Set all Fields to the default state
             ReferenceBusstopList.Clear()
             For x = 1 To BusstopAmount
-                Dim readChars2 As String = ""
                 Dim node As Xml.XmlNode
                 node = doc.DocumentElement.Item("BusstopStrings").ChildNodes.Item(x - 1)
                 Dim tmp_string As String = node.InnerText
@@ -411,7 +406,7 @@ Partial Public Class Form1
                     tmp_char = Convert.ToInt32(node.Attributes.ItemOf("MaxLength").Value)
                 End If
                 Dim tmp_charstring As String = node.Attributes.ItemOf("Characters").Value
-                Dim tmp_stringValue As New StringValue(tmp_string, readChars2, tmp_char, tmp_charstring)
+                Dim tmp_stringValue As New StringValue(tmp_string, "", tmp_char, tmp_charstring)
                 ReferenceBusstopList.Add(tmp_stringValue)
             Next
 

@@ -1,7 +1,4 @@
-Imports System.Math
-Imports System.Drawing.Bitmap
 Imports System.IO
-Imports System.Text
 
 Module Save
 
@@ -9,12 +6,10 @@ Module Save
     ''' This returns True only after the file is written and the save labels are updated. Any
     ''' exception anywhere returns False and nothing is reported here.
     ''' </summary>
-    Public Function SaveHOF(ByVal FileName As String)
-        Dim sw As FileStream = Nothing
+    Public Function SaveHOF(ByVal FileName As String) As Boolean
+        Dim hofStream As FileStream = Nothing
         Try
-            Dim txt As String = ""
-
-            txt = "#####TEMPLATE FILE#####" & vbCrLf
+            Dim txt As String = "#####TEMPLATE FILE#####" & vbCrLf
             txt += Form1.TemplateFile & vbCrLf & vbCrLf
             txt += "#####COMMENT#####" & vbCrLf
             txt += Form1.txtAuthorsText.Text & vbCrLf
@@ -119,17 +114,17 @@ Module Save
             End If
 
             'Create or open file.
-            sw = New FileStream(FileName, FileMode.OpenOrCreate, FileAccess.Write)
+            hofStream = New FileStream(FileName, FileMode.OpenOrCreate, FileAccess.Write)
 
             'Write the Detail to the file. 
-            Dim sw2 As New StreamWriter(sw, System.Text.Encoding.Default)
+            Dim writer As New StreamWriter(hofStream, System.Text.Encoding.Default)
             ' On .NET Framework, Encoding.Default is the system ANSI code page. Characters it
             ' cannot represent are not kept as typed.
-            sw2.Write(txt)
+            writer.Write(txt)
 
             'Close the file. 
-            sw2.Close()
-            sw.Close()
+            writer.Close()
+            hofStream.Close()
 
             Form1.ChangedSinceSaving = False
             Form1.lblSaveChangings.Visible = False
@@ -142,7 +137,7 @@ Module Save
             ' A write that fails partway closes the file again, so it does not stay locked. The
             ' close can fail on the same error.
             Try
-                If sw IsNot Nothing Then sw.Close()
+                If hofStream IsNot Nothing Then hofStream.Close()
             Catch
             End Try
             SaveHOF = False
@@ -150,24 +145,24 @@ Module Save
     End Function
 
     Public Sub SaveAs()
-        Dim Save As New SaveFileDialog
-        Save.Title = "Select the output HOF file."
+        Dim saveDialog As New SaveFileDialog
+        saveDialog.Title = "Select the output HOF file."
         ' An empty HOFPath means the file has not been saved yet, so a default name is offered.
         If Form1.HOFPath = "" Then
-            Save.FileName = "NewFile1.hof"
+            saveDialog.FileName = "NewFile1.hof"
         Else
-            Save.FileName = IO.Path.GetFileName(Form1.HOFPath)
+            saveDialog.FileName = IO.Path.GetFileName(Form1.HOFPath)
         End If
 
-        Save.Filter = "HOF Files (*.hof)|*.hof"
-        If Save.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+        saveDialog.Filter = "HOF Files (*.hof)|*.hof"
+        If saveDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
 
-            If Not SaveHOF(Save.FileName) Then
+            If Not SaveHOF(saveDialog.FileName) Then
                 MessageBox.Show("The file could not be saved.", "Saving Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Else
                 ' The path and window title change only when the save succeeds.
-                Form1.HOFPath = Save.FileName
-                Form1.Text = System.IO.Path.GetFileName(Save.FileName) & " - HOF Creator " & Form1.Version
+                Form1.HOFPath = saveDialog.FileName
+                Form1.Text = System.IO.Path.GetFileName(saveDialog.FileName) & " - HOF Creator " & Form1.Version
             End If
         End If
     End Sub
