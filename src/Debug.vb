@@ -108,15 +108,15 @@ Public Class Debug
 					' with i below j, is reported, so three routes sharing one code give three
 					' reports.
 					If Form1.Routes(i).Line & Form1.Routes(i).RouteNumber = Form1.Routes(j).Line & Form1.Routes(j).RouteNumber Then ' We found 2 routes on the same route, and we need to validate all kinds of direction.
-						Dim dTemp As Boolean = False
+						Dim alreadyReported As Boolean = False
 						For Each item As RouteDublettes In RouteDubl
 							If (item.First = i And item.Second = j) Or (item.First = j And item.Second = i) Then ' We already found that this dublette was found.
-								dTemp = True
+								alreadyReported = True
 								Exit For
 							End If
 						Next
 
-						If Not dTemp Then ' If it's not true, we found a dublette. So report it!
+						If Not alreadyReported Then ' If it's not true, we found a dublette. So report it!
 							Dim DublTemp As RouteDublettes
 							DublTemp.First = i
 							DublTemp.Second = j
